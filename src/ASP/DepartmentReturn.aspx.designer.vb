@@ -8,6 +8,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScope()> _
     Public Class pharmacy_departmentreturn_aspx
         Inherits Global.Pharmacy_DepartmentReturn
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
 
