@@ -1,0 +1,26 @@
+''' <summary>A pharmacy of the test's own, with its settings and one department outlet, and the issues the test
+''' makes of it. Items, suppliers and taxes are those of stubs/data.sql.</summary>
+Public Class TestPharmacy
+    Public ReadOnly Code As String = NewCode("P")
+    Public ReadOnly Outlet As String = NewCode("D")
+    Public ReadOnly OutletName As String = "Ward " & Outlet
+
+    Public Sub New(Optional ByVal visible As String = "Y")
+        Scalar("INSERT INTO outlet (ou_code, ouc_desc, ouc_type) VALUES (@p0, 'Pharmacy ' || @p0, 'P'), (@p1, @p2, 'D');" &
+               "INSERT INTO pharmacysetting VALUES (@p0, @p3, @p3, @p3)", Code, Outlet, OutletName, visible)
+    End Sub
+
+    ''' <summary>Adds an issue to the outlet, with lines (item, quantity, MRP type, MRP, tax, strip, pack); returns its key.</summary>
+    Public Function AddIssue(ByVal number As String, ByVal day As Date,
+                             ByVal ParamArray lines() As (Item As String, Qty As Decimal, MrpType As String, Mrp As Decimal, Tax As String, Strip As Decimal, Pack As Decimal)) As Integer
+        Dim slno As Integer = CInt(Scalar("INSERT INTO issuemast (ou_code, imc_oucode, im_no, imd_date) VALUES (@p0, @p1, @p2, @p3) RETURNING imc_slno",
+                                          Code, Outlet, number, day))
+        For Each line In lines
+            Scalar("INSERT INTO issuedetl (imc_slno, it_code, su_code, itc_batchno, itd_expdate, itn_qty, itc_mrptype, itc_purtype, itn_mrp, " &
+                   "itn_originalmrp, tx_code, itn_prate, itn_strip, itn_pack, idn_amount, itc_doctype, itc_docno) " &
+                   "VALUES (@p0, @p1, 'S01', 'B' || @p1, DATE '2030-06-30', @p2, @p3, @p3, @p4, @p4, @p5, @p4 * 0.8, @p6, @p7, 0, 'PR', 'PR1')",
+                   slno, line.Item, line.Qty, line.MrpType, line.Mrp, line.Tax, line.Strip, line.Pack)
+        Next
+        Return slno
+    End Function
+End Class
