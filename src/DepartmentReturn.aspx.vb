@@ -729,6 +729,13 @@ Partial Class Pharmacy_DepartmentReturn
             End If
         End Try
     End Function
+
+    ''' <summary>The department outlets whose name holds the typed text, for the outlet's autocomplete.</summary>
+    <WebMethod()>
+    Public Shared Function GetOutlets(ByVal text As String) As List(Of Dictionary(Of String, String))
+        Return (New PharmacyBLL).GetDepartmentOutlets(text).Rows.Cast(Of DataRow)().Select(Function(row) New Dictionary(Of String, String) From {
+            {"Code", row("ou_code").ToString()}, {"Name", row("ouc_desc").ToString()}}).ToList()
+    End Function
 #End Region
 
 End Class

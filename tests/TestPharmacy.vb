@@ -23,4 +23,15 @@ Public Class TestPharmacy
         Next
         Return slno
     End Function
+
+    ''' <summary>Saves a return of the issue's lines, in line order, with the quantities (0 leaves a line out); returns its key.</summary>
+    Public Function AddReturn(ByVal issue As Integer, ByVal cancel As String, ByVal ParamArray qty() As Decimal) As Integer
+        Dim key As Integer = CInt(Scalar("INSERT INTO deptretmast (drc_no, ou_code, imc_slno, drd_date, drc_cancel) " &
+                                         "SELECT COALESCE(MAX(drc_no), 0) + 1, @p0, @p1, now(), @p2 FROM deptretmast WHERE ou_code = @p0 RETURNING drc_slno",
+                                         Code, issue, cancel))
+        Scalar("INSERT INTO deptretdetl (drc_slno, itc_slno, it_code, drn_qty, drc_cancel) SELECT @p0, itc_slno, it_code, (@p1::numeric[])[n], @p2 " &
+               "FROM (SELECT itc_slno, it_code, row_number() OVER (ORDER BY itc_slno) AS n FROM issuedetl WHERE imc_slno = @p3) lines " &
+               "WHERE (@p1::numeric[])[n] > 0", key, qty, cancel, issue)
+        Return key
+    End Function
 End Class

@@ -46,9 +46,9 @@ Public Class WebSession
         Return Inputs().First(Function(i) i("id").EndsWith(idEnd))("value")
     End Function
 
-    ''' <summary>The values of the inputs whose id ends with the text, in page order.</summary>
-    Public Function Values(ByVal idEnd As String) As List(Of String)
-        Return Inputs().Where(Function(i) i("id").EndsWith(idEnd)).Select(Function(i) i("value")).ToList()
+    ''' <summary>The values of the inputs whose id matches the pattern, in page order.</summary>
+    Public Function Values(ByVal idPattern As String) As List(Of String)
+        Return Inputs().Where(Function(i) Regex.IsMatch(i("id"), idPattern)).Select(Function(i) i("value")).ToList()
     End Function
 
     ''' <summary>The scripts the server registered to run once the page has loaded.</summary>
