@@ -342,6 +342,7 @@ Partial Class Pharmacy_DepartmentReturn
                             _deptRetDtl.DRC_MRPTYPE = CType(.Items(j).FindControl("hdmrptype"), HtmlInputHidden).Value
                             _deptRetDtl.DRN_MRP = CType(.Items(j).FindControl("lblitn_mrp"), HtmlGenericControl).InnerText.Trim
                             _deptRetDtl.TX_CODE = CType(.Items(j).FindControl("Hdtx_code"), HtmlInputHidden).Value
+                            _deptRetDtl.TXN_SALPER = CType(.Items(j).FindControl("hdtxn_salper"), HtmlInputHidden).Value
                             _deptRetDtl.DRC_PURTYPE = CType(.Items(j).FindControl("hdpurtype"), HtmlInputHidden).Value
                             _deptRetDtl.DRN_PRATE = CType(.Items(j).FindControl("lblitn_prate"), HtmlGenericControl).InnerText
                             _deptRetDtl.OUC_STOCK = CType(.Items(j).FindControl("hdouc_stock"), HtmlInputHidden).Value

@@ -12,9 +12,9 @@ INSERT INTO pharmacysetting (ou_code, phc_barcode, phc_purrate_deptret, su_code)
 
 INSERT INTO finyear (fyc_code, fyd_from, fyd_to)
     SELECT y || '-' || (y + 1), make_date(y, 4, 1), make_date(y + 1, 3, 31) FROM generate_series(2020, 2035) AS y;
--- The pharmacy's stock of last month is closed.
+-- The Operation Theatre's stock of last month is closed.
 INSERT INTO monthlyclose (ou_code, mcn_year, mcn_month, mcc_type)
-    SELECT 'PH01', extract(year FROM d)::int, extract(month FROM d)::int, 'O' FROM (SELECT current_date - interval '1 month' AS d) m;
+    SELECT 'OT01', extract(year FROM d)::int, extract(month FROM d)::int, 'O' FROM (SELECT current_date - interval '1 month' AS d) m;
 
 INSERT INTO supplier (su_code, suc_name) VALUES ('S01', 'Medline Distributors'), ('S02', 'Cure Pharma');
 INSERT INTO tax (tx_code, txc_alias, txn_salper) VALUES ('T0', 'NIL', 0), ('T5', 'GST 5%', 5), ('T12', 'GST 12%', 12);
