@@ -737,6 +737,14 @@ Partial Class Pharmacy_DepartmentReturn
         Return (New PharmacyBLL).GetDepartmentOutlets(text).Rows.Cast(Of DataRow)().Select(Function(row) New Dictionary(Of String, String) From {
             {"Code", row("ou_code").ToString()}, {"Name", row("ouc_desc").ToString()}}).ToList()
     End Function
+
+    ''' <summary>The signed-in pharmacy's department returns, for the search popup that opens one of them.</summary>
+    <WebMethod(EnableSession:=True)>
+    Public Shared Function GetDeptReturns() As List(Of Dictionary(Of String, String))
+        Return (New PharmacyBLL).GetDeptReturns(System.Web.HttpContext.Current.Session("PHCode")).Rows.Cast(Of DataRow)().Select(Function(row) New Dictionary(Of String, String) From {
+            {"Key", row("drc_slno").ToString()}, {"Number", row("drc_no").ToString()}, {"Date", row("drd_date").ToString()},
+            {"Outlet", row("ouc_desc").ToString()}, {"Cancelled", row("drc_cancel").ToString()}}).ToList()
+    End Function
 #End Region
 
 End Class
