@@ -42,11 +42,7 @@ Public Class IssueTests
         Dim pharmacy As New TestPharmacy()
         pharmacy.AddIssue("000071", Date.Today, ("I001", 20D, "N", 2D, "T5", 1D, 1D), ("I002", 30D, "P", 45D, "T12", 10D, 1D))
         pharmacy.AddIssue("000072", Date.Today, ("I003", 100D, "B", 500D, "T0", 2D, 5D))
-        Dim web As New WebSession()
-        web.SignIn(pharmacy.Code)
-        web.PostBack("ImbtnFootAddRow", Footer("71"))
-        web.PostBack("ImbtnFootAddRow", Footer("72"))
-        web.PostBack("btnOk")
+        Dim web As WebSession = pharmacy.LoadIssues("71", "72")
         Assert.Equal({"I001", "I002", "I003"}, web.Values(ReturnItems))
         Assert.Equal({"20", "30", "100"}, web.Values("_hdBalQty_\d+$"))
         Assert.Equal({"5.00", "12.00", "0.00"}, web.Values("_hdtxn_salper_\d+$"))
@@ -55,10 +51,7 @@ Public Class IssueTests
 
     <Fact>
     Public Sub AnIssueNumberThatMatchesNoIssueWarnsNoDataFound()
-        Dim web As New WebSession()
-        web.SignIn(New TestPharmacy().Code)
-        web.PostBack("ImbtnFootAddRow", Footer("999"))
-        web.PostBack("btnOk")
+        Dim web As WebSession = New TestPharmacy().LoadIssues("999")
         Assert.Contains("ShowError('Warning','No data found')", web.StartupScripts())
         Assert.Empty(web.Values(ReturnItems))
     End Sub
@@ -68,10 +61,7 @@ Public Class IssueTests
         Dim pharmacy As New TestPharmacy()
         Dim issue As Integer = pharmacy.AddIssue("000073", Date.Today, ("I001", 20D, "N", 2D, "T5", 1D, 1D), ("I002", 30D, "P", 45D, "T12", 10D, 1D))
         pharmacy.AddReturn(issue, "N", 20D, 10D)
-        Dim web As New WebSession()
-        web.SignIn(pharmacy.Code)
-        web.PostBack("ImbtnFootAddRow", Footer("73"))
-        web.PostBack("btnOk")
+        Dim web As WebSession = pharmacy.LoadIssues("73")
         Assert.Equal({"I002"}, web.Values(ReturnItems))
         Assert.Equal({"20"}, web.Values("_hdBalQty_\d+$"))
     End Sub

@@ -1,23 +1,10 @@
 Public Class SaveTests
-    Private Shared ReadOnly Today As String = Date.Today.ToString("dd/MM/yyyy")
-
-    ''' <summary>Signs in to the pharmacy and loads the lines of the typed issues into the return grid.</summary>
-    Private Shared Function LoadIssues(ByVal pharmacy As TestPharmacy, ByVal ParamArray numbers() As String) As WebSession
-        Dim web As New WebSession()
-        web.SignIn(pharmacy.Code)
-        For Each number As String In numbers
-            web.PostBack("ImbtnFootAddRow", New Dictionary(Of String, String) From {{"footDate", Today}, {"footIssueNo", number}})
-        Next
-        web.PostBack("btnOk")
-        Return web
-    End Function
-
     <Fact>
     Public Sub ASaveOfTwoIssuesLinesSavesAMasterPerIssueWithItsLinesAndAmounts()
         Dim pharmacy As New TestPharmacy()
         Dim first As Integer = pharmacy.AddIssue("000091", Date.Today, ("I001", 20D, "N", 2D, "T5", 1D, 1D), ("I002", 30D, "P", 45D, "T12", 10D, 1D))
         Dim second As Integer = pharmacy.AddIssue("000092", Date.Today, ("I003", 100D, "B", 500D, "T0", 2D, 5D))
-        Dim web As WebSession = LoadIssues(pharmacy, "91", "92")
+        Dim web As WebSession = pharmacy.LoadIssues("91", "92")
         Assert.Equal("000001", web.Value("txtDocNo"))
         web.PostBack("btnSave", New Dictionary(Of String, String) From {{"RpttxtQty_0", "5"}, {"RpttxtQty_1", "15"}, {"RpttxtQty_2", "20"}})
 
@@ -30,7 +17,7 @@ Public Class SaveTests
                      Scalar("SELECT string_agg(concat_ws(' ', d.it_code, d.drn_qty, d.drn_amount, d.txn_salper, d.drc_oucode, d.us_code, d.ddc_mhcode), ';' ORDER BY d.itc_slno) " &
                             "FROM deptretdetl d JOIN deptretmast m ON m.drc_slno = d.drc_slno WHERE m.ou_code = @p0", pharmacy.Code).ToString())
 
-        Dim again As WebSession = LoadIssues(pharmacy, "91")
+        Dim again As WebSession = pharmacy.LoadIssues("91")
         Assert.Equal({"15", "15"}, again.Values("_hdBalQty_\d+$"))
     End Sub
 
@@ -48,7 +35,7 @@ Public Class SaveTests
     Public Sub ARowWithoutAQuantityWarnsAndSavesNothing()
         Dim pharmacy As New TestPharmacy()
         pharmacy.AddIssue("000093", Date.Today, ("I001", 20D, "N", 2D, "T5", 1D, 1D), ("I002", 30D, "P", 45D, "T12", 10D, 1D))
-        Dim web As WebSession = LoadIssues(pharmacy, "93")
+        Dim web As WebSession = pharmacy.LoadIssues("93")
         web.PostBack("btnSave", New Dictionary(Of String, String) From {{"RpttxtQty_0", "5"}})
         Assert.Contains("ShowError('Warning','Qty is not Entered')", web.StartupScripts())
         Assert.Equal(0L, Scalar("SELECT count(*) FROM deptretmast WHERE ou_code = @p0", pharmacy.Code))

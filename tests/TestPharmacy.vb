@@ -34,4 +34,15 @@ Public Class TestPharmacy
                "WHERE (@p1::numeric[])[n] > 0", key, qty, cancel, issue)
         Return key
     End Function
+
+    ''' <summary>Signs in to the pharmacy, types the issues of today with those numbers and loads their lines (Ok).</summary>
+    Public Function LoadIssues(ByVal ParamArray numbers() As String) As WebSession
+        Dim web As New WebSession()
+        web.SignIn(Code)
+        For Each number As String In numbers
+            web.PostBack("ImbtnFootAddRow", New Dictionary(Of String, String) From {{"footDate", Date.Today.ToString("dd/MM/yyyy")}, {"footIssueNo", number}})
+        Next
+        web.PostBack("btnOk")
+        Return web
+    End Function
 End Class
