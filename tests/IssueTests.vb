@@ -3,24 +3,20 @@ Public Class IssueTests
     Private Const IssueRows As String = "^rptIssue_ctl\d+_HidIssueNo_\d+$"
     Private Const ReturnItems As String = "^rptReturnDetails_ctl\d+_hdit_code_\d+$"
 
-    Private Shared Function Footer(ByVal number As String) As Dictionary(Of String, String)
-        Return New Dictionary(Of String, String) From {{"footDate", Today}, {"footIssueNo", number}}
-    End Function
-
     <Fact>
     Public Sub TypedIssuesAreAddedEditedAndDeleted()
         Dim web As New WebSession()
         web.SignIn(New TestPharmacy().Code)
-        web.PostBack("ImbtnFootAddRow", Footer("7"))
-        web.PostBack("ImbtnFootAddRow", Footer("8"))
+        web.PostBack("ImbtnFootAddRow", TestPharmacy.Footer("7"))
+        web.PostBack("ImbtnFootAddRow", TestPharmacy.Footer("8"))
         Assert.Equal({"7", "8"}, web.Values(IssueRows))
 
-        web.PostBack("ctl01_ImbtnEditRow_0", Footer("1"))
+        web.PostBack("ctl01_ImbtnEditRow_0", TestPharmacy.Footer("1"))
         Assert.Equal("7", web.Value("footIssueNo"))
-        web.PostBack("ImbtnFootAddRow", Footer("9"))
+        web.PostBack("ImbtnFootAddRow", TestPharmacy.Footer("9"))
         Assert.Equal({"9", "8"}, web.Values(IssueRows))
 
-        web.PostBack("ctl01_ImbtnDeleteRow_0", Footer("1"))
+        web.PostBack("ctl01_ImbtnDeleteRow_0", TestPharmacy.Footer("1"))
         Assert.Equal({"8"}, web.Values(IssueRows))
         Assert.Equal({"1"}, web.Values("^rptIssue_ctl\d+_HdSlno_\d+$"))
     End Sub
@@ -29,10 +25,10 @@ Public Class IssueTests
     Public Sub TheIssueEntryWarnsOfAnEmptyNumberAndOfADuplicate()
         Dim web As New WebSession()
         web.SignIn(New TestPharmacy().Code)
-        web.PostBack("ImbtnFootAddRow", Footer(""))
+        web.PostBack("ImbtnFootAddRow", TestPharmacy.Footer(""))
         Assert.Contains("ShowError('Warning','Issue number cannot be null')", web.StartupScripts())
-        web.PostBack("ImbtnFootAddRow", Footer("7"))
-        web.PostBack("ImbtnFootAddRow", Footer("7"))
+        web.PostBack("ImbtnFootAddRow", TestPharmacy.Footer("7"))
+        web.PostBack("ImbtnFootAddRow", TestPharmacy.Footer("7"))
         Assert.Contains("ShowError('Warning','Duplicate entry')", web.StartupScripts())
         Assert.Equal({"7"}, web.Values(IssueRows))
     End Sub
@@ -60,7 +56,7 @@ Public Class IssueTests
     Public Sub ALineThatIsFullyReturnedIsNotListedAndAPartlyReturnedOneShowsItsBalance()
         Dim pharmacy As New TestPharmacy()
         Dim issue As Integer = pharmacy.AddIssue("000073", Date.Today, ("I001", 20D, "N", 2D, "T5", 1D, 1D), ("I002", 30D, "P", 45D, "T12", 10D, 1D))
-        pharmacy.AddReturn(issue, "N", 20D, 10D)
+        pharmacy.AddReturn(issue, 20D, 10D)
         Dim web As WebSession = pharmacy.LoadIssues("73")
         Assert.Equal({"I002"}, web.Values(ReturnItems))
         Assert.Equal({"20"}, web.Values("_hdBalQty_\d+$"))
@@ -86,7 +82,7 @@ Public Class IssueTests
     <Fact>
     Public Sub IssueOkWarnsWhenNothingOfTheCheckedIssuesIsLeftToReturn()
         Dim pharmacy As New TestPharmacy()
-        pharmacy.AddReturn(pharmacy.AddIssue("000084", Date.Today, ("I001", 20D, "N", 2D, "T5", 1D, 1D)), "N", 20D)
+        pharmacy.AddReturn(pharmacy.AddIssue("000084", Date.Today, ("I001", 20D, "N", 2D, "T5", 1D, 1D)), 20D)
         Dim web As New WebSession()
         web.SignIn(pharmacy.Code)
         web.PostBack("btnIssueLoad", New Dictionary(Of String, String) From {{"hdOucode", pharmacy.Outlet}})

@@ -24,14 +24,14 @@ Public Class TestPharmacy
         Return slno
     End Function
 
-    ''' <summary>Saves a return of the issue's lines, in line order, with the quantities (0 leaves a line out); returns its key.</summary>
-    Public Function AddReturn(ByVal issue As Integer, ByVal cancel As String, ByVal ParamArray qty() As Decimal) As Integer
+    ''' <summary>Saves a return (not cancelled) of the issue's lines, in line order, with the quantities (0 leaves a line out); returns its key.</summary>
+    Public Function AddReturn(ByVal issue As Integer, ByVal ParamArray qty() As Decimal) As Integer
         Dim key As Integer = CInt(Scalar("INSERT INTO deptretmast (drc_no, ou_code, imc_slno, drd_date, drc_cancel) " &
-                                         "SELECT COALESCE(MAX(drc_no), 0) + 1, @p0, @p1, now(), @p2 FROM deptretmast WHERE ou_code = @p0 RETURNING drc_slno",
-                                         Code, issue, cancel))
-        Scalar("INSERT INTO deptretdetl (drc_slno, itc_slno, it_code, drn_qty, drc_cancel) SELECT @p0, itc_slno, it_code, (@p1::numeric[])[n], @p2 " &
-               "FROM (SELECT itc_slno, it_code, row_number() OVER (ORDER BY itc_slno) AS n FROM issuedetl WHERE imc_slno = @p3) lines " &
-               "WHERE (@p1::numeric[])[n] > 0", key, qty, cancel, issue)
+                                         "SELECT COALESCE(MAX(drc_no), 0) + 1, @p0, @p1, now(), 'N' FROM deptretmast WHERE ou_code = @p0 RETURNING drc_slno",
+                                         Code, issue))
+        Scalar("INSERT INTO deptretdetl (drc_slno, itc_slno, it_code, drn_qty, drc_cancel) SELECT @p0, itc_slno, it_code, (@p1::numeric[])[n], 'N' " &
+               "FROM (SELECT itc_slno, it_code, row_number() OVER (ORDER BY itc_slno) AS n FROM issuedetl WHERE imc_slno = @p2) lines " &
+               "WHERE (@p1::numeric[])[n] > 0", key, qty, issue)
         Return key
     End Function
 
@@ -40,9 +40,14 @@ Public Class TestPharmacy
         Dim web As New WebSession()
         web.SignIn(Code)
         For Each number As String In numbers
-            web.PostBack("ImbtnFootAddRow", New Dictionary(Of String, String) From {{"footDate", Date.Today.ToString("dd/MM/yyyy")}, {"footIssueNo", number}})
+            web.PostBack("ImbtnFootAddRow", Footer(number))
         Next
         web.PostBack("btnOk")
         Return web
+    End Function
+
+    ''' <summary>The issue entry's footer with today's date and the number, as posted when a row is added.</summary>
+    Public Shared Function Footer(ByVal number As String) As Dictionary(Of String, String)
+        Return New Dictionary(Of String, String) From {{"footDate", Date.Today.ToString("dd/MM/yyyy")}, {"footIssueNo", number}}
     End Function
 End Class
