@@ -100,7 +100,7 @@ Partial Class Pharmacy_DepartmentReturn
         DtIssueList.Columns.Add("Slno")
         DtIssueList.Columns.Add("IssueDate")
         DtIssueList.Columns.Add("IssueNo")
-        If (CType(rptIssue.Controls(rptIssue.Controls.Count - 1).Controls(0).FindControl("footIssueNo"), HtmlInputText).Value = "") Then
+        If e.CommandName = "AddRow" AndAlso (CType(rptIssue.Controls(rptIssue.Controls.Count - 1).Controls(0).FindControl("footIssueNo"), HtmlInputText).Value = "") Then
             _genFun.RunScript(Me, "ShowError('Warning','Issue number cannot be null');", False)
             CType(rptIssue.Controls(rptIssue.Controls.Count - 1).Controls(0).FindControl("footIssueNo"), HtmlInputText).Focus()
             Return
@@ -159,6 +159,7 @@ Partial Class Pharmacy_DepartmentReturn
 
         If e.CommandName = "Edit" Then
             hdIssueEdited.Value = "E"
+            CType(rptIssue.Controls(rptIssue.Controls.Count - 1).Controls(0).FindControl("footDate"), HtmlInputText).Value = Date.Today.ToString("dd/MM/yyyy")
             With rptIssue
                 For i = 0 To rptIssue.Items.Count - 1
                     If e.CommandArgument = DirectCast(.Items(i).FindControl("HdSlno"), HtmlInputHidden).Value Then
@@ -173,7 +174,6 @@ Partial Class Pharmacy_DepartmentReturn
                     End If
                 Next i
             End With
-            CType(rptIssue.Controls(rptIssue.Controls.Count - 1).Controls(0).FindControl("footDate"), HtmlInputText).Value = Date.Today.ToString("dd/MM/yyyy")
             _genFun.RunScript(Me, "dateload();", False)
         End If
 

@@ -7,16 +7,20 @@ Public Class IssueTests
     Public Sub TypedIssuesAreAddedEditedAndDeleted()
         Dim web As New WebSession()
         web.SignIn(New TestPharmacy().Code)
-        web.PostBack("ImbtnFootAddRow", TestPharmacy.Footer("7"))
+        Dim yesterday As String = Date.Today.AddDays(-1).ToString("dd/MM/yyyy")
+        web.PostBack("ImbtnFootAddRow", New Dictionary(Of String, String) From {{"footDate", yesterday}, {"footIssueNo", "7"}})
         web.PostBack("ImbtnFootAddRow", TestPharmacy.Footer("8"))
         Assert.Equal({"7", "8"}, web.Values(IssueRows))
 
-        web.PostBack("ctl01_ImbtnEditRow_0", TestPharmacy.Footer("1"))
+        ' Edit and Delete are clicked with the footer's number empty, as it is after adding; the edited row keeps its date.
+        web.PostBack("ctl01_ImbtnEditRow_0")
         Assert.Equal("7", web.Value("footIssueNo"))
-        web.PostBack("ImbtnFootAddRow", TestPharmacy.Footer("9"))
+        Assert.Equal(yesterday, web.Value("footDate"))
+        web.PostBack("ImbtnFootAddRow", New Dictionary(Of String, String) From {{"footIssueNo", "9"}})
         Assert.Equal({"9", "8"}, web.Values(IssueRows))
+        Assert.Equal({yesterday, Today}, web.Values("^rptIssue_ctl\d+_HidIssueDate_\d+$"))
 
-        web.PostBack("ctl01_ImbtnDeleteRow_0", TestPharmacy.Footer("1"))
+        web.PostBack("ctl01_ImbtnDeleteRow_0")
         Assert.Equal({"8"}, web.Values(IssueRows))
         Assert.Equal({"1"}, web.Values("^rptIssue_ctl\d+_HdSlno_\d+$"))
     End Sub
