@@ -243,12 +243,13 @@ Partial Class Pharmacy_DepartmentReturn
             dtIssueDetailGrid.Columns.Add("itc_breakable")
             dtIssueDetailGrid.Columns.Add("itn_breakqty")
 
+            Dim issueItems As List(Of RepeaterItem) = rptIssue.Items.Cast(Of RepeaterItem)().ToList()
             With rptIssue
                 For j As Integer = 0 To rptIssue.Items.Count - 1
-                    issueDate = DirectCast(.Items(j).FindControl("HidIssueDate"), HtmlInputHidden).Value
+                    issueDate = DirectCast(issueItems(j).FindControl("HidIssueDate"), HtmlInputHidden).Value
                     Dim dtbilldate As Date
                     _genFun.ConvertToDate(issueDate, dtbilldate, "dd/MM/yyyy")
-                    issueNo = DirectCast(.Items(j).FindControl("HidIssueNo"), HtmlInputHidden).Value
+                    issueNo = DirectCast(issueItems(j).FindControl("HidIssueNo"), HtmlInputHidden).Value
                     issueNo = issueNo.PadLeft(6, "0")
                     slno = _pharmacyBLL.GetIssueSlno(issueNo, dtbilldate, drslNo)
                     dtGrid = _pharmacyBLL.GetIssueDetails(slno)

@@ -50,10 +50,12 @@ Public Class IssueTests
     End Sub
 
     <Fact>
-    Public Sub AnIssueNumberThatMatchesNoIssueWarnsNoDataFound()
-        Dim web As WebSession = New TestPharmacy().LoadIssues("999")
+    Public Sub AnIssueNumberThatMatchesNoIssueWarnsNoDataFoundAndTheIssuesAfterItStillLoad()
+        Dim pharmacy As New TestPharmacy()
+        pharmacy.AddIssue("000074", Date.Today, ("I001", 20D, "N", 2D, "T5", 1D, 1D))
+        Dim web As WebSession = pharmacy.LoadIssues("999", "74")
         Assert.Contains("ShowError('Warning','No data found')", web.StartupScripts())
-        Assert.Empty(web.Values(ReturnItems))
+        Assert.Equal({"I001"}, web.Values(ReturnItems))
     End Sub
 
     <Fact>
