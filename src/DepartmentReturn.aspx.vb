@@ -47,10 +47,10 @@ Partial Class Pharmacy_DepartmentReturn
                 dtGrid = _pharmacyBLL.LoadSearchData(drslNo)
                 dtGrid.Columns.Add("Issued_qty")
                 If dtIssuedDets.Rows.Count > 0 Then
-                    For iRows = 0 To dtIssuedDets.Rows.Count - 1
+                    For iRows = 0 To Math.Min(dtIssuedDets.Rows.Count, dtGrid.Rows.Count) - 1
                         dtGrid.Rows(iRows)("Issued_qty") = dtIssuedDets.Rows(iRows)("BAL_QTY").ToString
                     Next
-                Else
+                ElseIf dtGrid.Rows.Count > 0 Then
                     dtGrid.Rows(0)("Issued_qty") = 0
                 End If
                 If dtGrid.Rows.Count > 0 Then

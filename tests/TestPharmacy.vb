@@ -29,9 +29,9 @@ Public Class TestPharmacy
         Dim key As Integer = CInt(Scalar("INSERT INTO deptretmast (drc_no, ou_code, imc_slno, drd_date, drc_cancel) " &
                                          "SELECT COALESCE(MAX(drc_no), 0) + 1, @p0, @p1, now(), 'N' FROM deptretmast WHERE ou_code = @p0 RETURNING drc_slno",
                                          Code, issue))
-        Scalar("INSERT INTO deptretdetl (drc_slno, itc_slno, it_code, drn_qty, drc_cancel) SELECT @p0, itc_slno, it_code, (@p1::numeric[])[n], 'N' " &
-               "FROM (SELECT itc_slno, it_code, row_number() OVER (ORDER BY itc_slno) AS n FROM issuedetl WHERE imc_slno = @p2) lines " &
-               "WHERE (@p1::numeric[])[n] > 0", key, qty, issue)
+        Scalar("INSERT INTO deptretdetl (drc_slno, itc_slno, it_code, drn_qty, drc_cancel, drc_oucode, drc_mrptype, drc_purtype) SELECT @p0, itc_slno, it_code, (@p1::numeric[])[n], 'N', @p3, itc_mrptype, itc_purtype " &
+               "FROM (SELECT itc_slno, it_code, itc_mrptype, itc_purtype, row_number() OVER (ORDER BY itc_slno) AS n FROM issuedetl WHERE imc_slno = @p2) lines " &
+               "WHERE (@p1::numeric[])[n] > 0", key, qty, issue, Outlet)
         Return key
     End Function
 
