@@ -451,6 +451,7 @@ Partial Class Pharmacy_DepartmentReturn
             _genFun.RunScript(Me, "converttodecimal();", False)
         Catch ex As Exception
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & System.Web.HttpContext.Current.Request.RawUrl, ex, "", "")
+            _genFun.RunScript(Me, " ShowError('Warning','Data cannot be saved');", False)
         End Try
     End Sub
 
