@@ -39,9 +39,7 @@ Partial Class Pharmacy_DepartmentReturn
                 Dim slno As String
                 Dim dtGrid As New DataTable
                 Dim drslNo As String = Request("DrcSlNo")
-                Dim dtIssue As DataTable
                 dtIssuedDets = New DataTable
-                dtIssue = New DataTable
                 slno = _pharmacyBLL.GetSlno(drslNo)
                 dtIssuedDets = _pharmacyBLL.GetIssueDetails(slno)
                 dtGrid = _pharmacyBLL.LoadSearchData(drslNo)
@@ -351,8 +349,6 @@ Partial Class Pharmacy_DepartmentReturn
                             _deptRetDtl.OUC_STOCK = CType(.Items(j).FindControl("hdouc_stock"), HtmlInputHidden).Value
                             _deptRetDtl.DRN_STRIP = CType(.Items(j).FindControl("hditn_strip"), HtmlInputHidden).Value
                             _deptRetDtl.DRC_BATCHRQD = CType(.Items(j).FindControl("hdmcc_batchrqd"), HtmlInputHidden).Value
-                            Dim _dtbilldate As Date
-                            _genFun.ConvertToDate(DateTime.Now, _dtbilldate, "dd/MM/yyyy h:mm:ss tt")
                             _deptRetDtl.DRD_DATE = DateTime.Now
                             _deptRetDtl.DRC_CANCEL = CType(.Items(j).FindControl("hdimc_cancel"), HtmlInputHidden).Value
                             _deptRetDtl.DRN_PACK = CType(.Items(j).FindControl("hditn_pack"), HtmlInputHidden).Value
@@ -459,7 +455,6 @@ Partial Class Pharmacy_DepartmentReturn
 
 
     Protected Function ChekVar(ByVal a As Object) As String
-        Dim res As String
         Dim val As String = ""
         If (a = "N") Then
             val = "No."
@@ -468,8 +463,7 @@ Partial Class Pharmacy_DepartmentReturn
         ElseIf (a = "B") Then
             val = "Box"
         End If
-        res = val
-        Return res
+        Return val
     End Function
 
 
@@ -513,11 +507,9 @@ Partial Class Pharmacy_DepartmentReturn
         Dim drCode As String
         Dim itcSlno As New List(Of String)
         Dim delete As Boolean
-        Dim ITC_slno As String
         With rptReturnDetails
             For i As Integer = 0 To rptReturnDetails.Items.Count - 1
-                ITC_slno = CType(.Items(i).FindControl("hditc_slno"), HtmlInputHidden).Value
-                itcSlno.Add(ITC_slno)
+                itcSlno.Add(CType(.Items(i).FindControl("hditc_slno"), HtmlInputHidden).Value)
             Next
         End With
         drCode = CType(rptReturnDetails.Items(0).FindControl("hdimc_slno"), HtmlInputHidden).Value
@@ -714,7 +706,6 @@ Partial Class Pharmacy_DepartmentReturn
 #Region "Webmethod"
     <WebMethod()>
     Public Shared Function CheckMonthlyProcessexists(ByVal paramData As Dictionary(Of String, String)) As Integer
-        Dim _deptRetDeptIssueAck As New Pharmacy_DepartmentReturn
         Dim _genFun As New GenFunction
         Dim billdate As Date
         Try
