@@ -371,13 +371,13 @@ Partial Class Pharmacy_DepartmentReturn
                             vattax = Convert.ToDouble(IIf(_deptRetDtl.TXN_SALPER = "", "0", _deptRetDtl.TXN_SALPER))
                             If (_deptRetDtl.DRC_MRPTYPE = "N") Then
                                 'Calculation 1 - formula --- MRP * QTY + ((MRP * QTY )*tax/100) = amount
-                                totalsalesprice_dedetl = Convert.ToDouble(Convert.ToDouble(_deptRetDtl.DRN_QTY) * Convert.ToDouble(mrp) + Convert.ToDouble(_deptRetDtl.DRN_QTY) * Convert.ToDouble(mrp) * Convert.ToDouble(vattax) / 100)
+                                totalsalesprice_dedetl = Convert.ToDouble(_deptRetDtl.DRN_QTY) * mrp + Convert.ToDouble(_deptRetDtl.DRN_QTY) * mrp * vattax / 100
                             ElseIf (_deptRetDtl.DRC_MRPTYPE = "P") Then
                                 'calculation 2 - formula ---   Quantity / noofpacks * MRP + ( Quantity / noofpacks * MRP) * % of tax  = amount
                                 Dim mrpvalue As Double = Convert.ToDouble(_deptRetDtl.DRN_MRP)
-                                totalsalesprice_dedetl = Convert.ToDouble(_deptRetDtl.DRN_QTY) / Convert.ToDouble(strip) * Convert.ToDouble(mrp) + Convert.ToDecimal(_deptRetDtl.DRN_QTY) / Convert.ToDouble(strip) * Convert.ToDouble(mrp) * Convert.ToDouble(vattax) / 100
+                                totalsalesprice_dedetl = Convert.ToDouble(_deptRetDtl.DRN_QTY) / strip * mrp + Convert.ToDecimal(_deptRetDtl.DRN_QTY) / strip * mrp * vattax / 100
                             ElseIf (_deptRetDtl.DRC_MRPTYPE = "B") Then
-                                totalsalesprice_dedetl = Convert.ToDouble(_deptRetDtl.DRN_QTY) / Convert.ToDouble(strip) / Convert.ToDouble(_deptRetDtl.DRN_PACK) * Convert.ToDouble(mrp) + Convert.ToDouble(_deptRetDtl.DRN_QTY) / Convert.ToDouble(strip) / Convert.ToDouble(_deptRetDtl.DRN_PACK) * Convert.ToDouble(mrp) * Convert.ToDouble(vattax) / 100
+                                totalsalesprice_dedetl = Convert.ToDouble(_deptRetDtl.DRN_QTY) / strip / Convert.ToDouble(_deptRetDtl.DRN_PACK) * mrp + Convert.ToDouble(_deptRetDtl.DRN_QTY) / strip / Convert.ToDouble(_deptRetDtl.DRN_PACK) * mrp * vattax / 100
                             End If
                             _deptRetDtl.DRN_AMOUNT = totalsalesprice_dedetl.ToString
                             _deptRetDetl.Add(_deptRetDtl)
@@ -415,12 +415,12 @@ Partial Class Pharmacy_DepartmentReturn
                             vattax1 = Convert.ToDouble(IIf(items.TXN_SALPER = "", "0", items.TXN_SALPER))
                             If (items.DRC_MRPTYPE = "N") Then
                                 'Calculation 1 - formula --- MRP * QTY + ((MRP * QTY )*tax/100) = amount
-                                totalsaleamount = Convert.ToDouble(totalsaleamount + Convert.ToDouble(items.DRN_QTY) * Convert.ToDouble(mrp1) + Convert.ToDouble(items.DRN_QTY) * Convert.ToDouble(mrp1) * Convert.ToDouble(vattax1) / 100)
+                                totalsaleamount = totalsaleamount + Convert.ToDouble(items.DRN_QTY) * mrp1 + Convert.ToDouble(items.DRN_QTY) * mrp1 * vattax1 / 100
                             ElseIf (items.DRC_MRPTYPE = "P") Then
                                 'calculation 2 - formula ---   Quantity / noofpacks * MRP + ( Quantity / noofpacks * MRP) * % of tax  = amount
-                                totalsaleamount = totalsaleamount + Convert.ToDouble(items.DRN_QTY) / Convert.ToDouble(strip1) * Convert.ToDouble(mrp1) + Convert.ToDecimal(items.DRN_QTY) / Convert.ToDouble(strip1) * Convert.ToDouble(mrp1) * Convert.ToDouble(vattax1) / 100
+                                totalsaleamount = totalsaleamount + Convert.ToDouble(items.DRN_QTY) / strip1 * mrp1 + Convert.ToDecimal(items.DRN_QTY) / strip1 * mrp1 * vattax1 / 100
                             ElseIf (items.DRC_MRPTYPE = "B") Then
-                                totalsaleamount = totalsaleamount + Convert.ToDouble(items.DRN_QTY) / Convert.ToDouble(strip1) / Convert.ToDouble(items.DRN_PACK) * Convert.ToDouble(mrp1) + Convert.ToDouble(items.DRN_QTY) / Convert.ToDouble(strip1) / Convert.ToDouble(items.DRN_PACK) * Convert.ToDouble(mrp1) * Convert.ToDouble(vattax1) / 100
+                                totalsaleamount = totalsaleamount + Convert.ToDouble(items.DRN_QTY) / strip1 / Convert.ToDouble(items.DRN_PACK) * mrp1 + Convert.ToDouble(items.DRN_QTY) / strip1 / Convert.ToDouble(items.DRN_PACK) * mrp1 * vattax1 / 100
                             End If
                         End If
                     Next
