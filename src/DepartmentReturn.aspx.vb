@@ -12,7 +12,7 @@ Partial Class Pharmacy_DepartmentReturn
     Dim _genFun As New GenFunction
     Dim _pharmacyBLL As New PharmacyBLL
     Dim IpparamDT As New DataTable
-    Dim objdisbil As New IpDischargeBillBLL
+    Dim _ipDischargeBillBLL As New IpDischargeBillBLL
     Dim decimalcount As Decimal
 #Region "Page Load"
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -25,11 +25,11 @@ Partial Class Pharmacy_DepartmentReturn
             _genFun.RunScript(Me, "$('#DivIssueSearch').css('display', 'block');", False)
         End If
         If Not IsPostBack Then
-            Dim _hosiptalDTO As New HospitalDto
+            Dim _hospitalDTO As New HospitalDto
             Dim _hospitalBLL As New HospitalBLL
             Dim _genCriteria As New Criteria
-            _hosiptalDTO = _hospitalBLL.Retrieve(_genCriteria).ElementAtOrDefault(0)
-            decimalcount = IIf(Convert.ToDecimal(_hosiptalDTO.HospitalDecimal) = 0, 2, Convert.ToDecimal(_hosiptalDTO.HospitalDecimal))
+            _hospitalDTO = _hospitalBLL.Retrieve(_genCriteria).ElementAtOrDefault(0)
+            decimalcount = IIf(Convert.ToDecimal(_hospitalDTO.HospitalDecimal) = 0, 2, Convert.ToDecimal(_hospitalDTO.HospitalDecimal))
             hfDecimalCount.Value = decimalcount
             Initialise()
             IssueFrm.Value = _genFun.GetDateString(DateTime.Now, "dd/MM/yyyy")
@@ -204,7 +204,7 @@ Partial Class Pharmacy_DepartmentReturn
         Dim slno As String = ""
         Dim issueDate As String = "", issueNo As String = ""
         Dim rowdet As DataRow
-        Dim drslNo As String = Session("PHCode")
+        Dim phCode As String = Session("PHCode")
         Dim dtGrid As New DataTable
         Dim dtIssueDetailGrid As New DataTable
         Try
@@ -245,11 +245,11 @@ Partial Class Pharmacy_DepartmentReturn
             With rptIssue
                 For j As Integer = 0 To rptIssue.Items.Count - 1
                     issueDate = DirectCast(issueItems(j).FindControl("HidIssueDate"), HtmlInputHidden).Value
-                    Dim dtbilldate As Date
-                    _genFun.ConvertToDate(issueDate, dtbilldate, "dd/MM/yyyy")
+                    Dim parsedIssueDate As Date
+                    _genFun.ConvertToDate(issueDate, parsedIssueDate, "dd/MM/yyyy")
                     issueNo = DirectCast(issueItems(j).FindControl("HidIssueNo"), HtmlInputHidden).Value
                     issueNo = issueNo.PadLeft(6, "0")
-                    slno = _pharmacyBLL.GetIssueSlno(issueNo, dtbilldate, drslNo)
+                    slno = _pharmacyBLL.GetIssueSlno(issueNo, parsedIssueDate, phCode)
                     dtGrid = _pharmacyBLL.GetIssueDetails(slno)
                     If dtGrid.Rows.Count > 0 Then
                         For k As Integer = 0 To dtGrid.Rows.Count - 1
@@ -318,10 +318,10 @@ Partial Class Pharmacy_DepartmentReturn
         Dim strip As Double = 0
         Dim vattax As Double = 0
         Dim dr_search_no As String = ""
-        Dim checkItcSlno As New List(Of String)
-        Dim fincalyear As String
+        Dim issueSlnos As New List(Of String)
+        Dim financialYear As String
         Dim _SettingsBLL As New SettingsBLL
-        fincalyear = _SettingsBLL.GetFinancialYear(DateTime.Now)
+        financialYear = _SettingsBLL.GetFinancialYear(DateTime.Now)
         Try
             If (rptReturnDetails.Items.Count > 0) Then
 
@@ -329,14 +329,14 @@ Partial Class Pharmacy_DepartmentReturn
                     For j As Integer = 0 To rptReturnDetails.Items.Count - 1
                         If CType(.Items(j).FindControl("RpttxtQty"), HtmlInputText).Value <> "" Then
                             Dim _deptRetDtl As New DeptReturnDetl()
-                            Dim totalsalesprice_dedetl As Double = 0
+                            Dim detailAmount As Double = 0
                             _deptRetDtl.IT_CODE = CType(.Items(j).FindControl("hdit_code"), HtmlInputHidden).Value
                             _deptRetDtl.IMC_SLNO = CType(.Items(j).FindControl("hdimc_slno"), HtmlInputHidden).Value
                             _deptRetDtl.SU_CODE = CType(.Items(j).FindControl("hdsu_code"), HtmlInputHidden).Value
                             _deptRetDtl.DRC_BATCHNO = CType(.Items(j).FindControl("lblitc_batchno"), Label).Text
-                            Dim mfxplrydates As Date
-                            _genFun.ConvertToDate(CType(.Items(j).FindControl("lblitd_expdate"), Label).Text, mfxplrydates, "dd/MM/yyyy")
-                            _deptRetDtl.DRD_EXPDATE = mfxplrydates
+                            Dim expiryDate As Date
+                            _genFun.ConvertToDate(CType(.Items(j).FindControl("lblitd_expdate"), Label).Text, expiryDate, "dd/MM/yyyy")
+                            _deptRetDtl.DRD_EXPDATE = expiryDate
                             _deptRetDtl.DRN_QTY = CType(.Items(j).FindControl("RpttxtQty"), HtmlInputText).Value
                             _deptRetDtl.DRC_MRPTYPE = CType(.Items(j).FindControl("hdmrptype"), HtmlInputHidden).Value
                             _deptRetDtl.DRN_MRP = CType(.Items(j).FindControl("lblitn_mrp"), HtmlGenericControl).InnerText.Trim
@@ -361,7 +361,7 @@ Partial Class Pharmacy_DepartmentReturn
                             _deptRetDtl.DPN_ITN_BREAKQTY = CType(.Items(j).FindControl("hditn_breakqty"), HtmlInputHidden).Value
                             _deptRetDtl.DDC_MHCODE = Session("HoCode")
                             _deptRetDtl.US_CODE = Session("UserCode")
-                            _deptRetDtl.DRC_FINYEAR = fincalyear
+                            _deptRetDtl.DRC_FINYEAR = financialYear
                             _deptRetDtl.OU_CODE = Session("PHCode")
 
                             mrp = Convert.ToDouble(IIf(_deptRetDtl.DRN_MRP = "", "0", _deptRetDtl.DRN_MRP))
@@ -371,17 +371,17 @@ Partial Class Pharmacy_DepartmentReturn
                             vattax = Convert.ToDouble(IIf(_deptRetDtl.TXN_SALPER = "", "0", _deptRetDtl.TXN_SALPER))
                             If (_deptRetDtl.DRC_MRPTYPE = "N") Then
                                 'Calculation 1 - formula --- MRP * QTY + ((MRP * QTY )*tax/100) = amount
-                                totalsalesprice_dedetl = Convert.ToDouble(_deptRetDtl.DRN_QTY) * mrp + Convert.ToDouble(_deptRetDtl.DRN_QTY) * mrp * vattax / 100
+                                detailAmount = Convert.ToDouble(_deptRetDtl.DRN_QTY) * mrp + Convert.ToDouble(_deptRetDtl.DRN_QTY) * mrp * vattax / 100
                             ElseIf (_deptRetDtl.DRC_MRPTYPE = "P") Then
                                 'calculation 2 - formula ---   Quantity / noofpacks * MRP + ( Quantity / noofpacks * MRP) * % of tax  = amount
                                 Dim mrpvalue As Double = Convert.ToDouble(_deptRetDtl.DRN_MRP)
-                                totalsalesprice_dedetl = Convert.ToDouble(_deptRetDtl.DRN_QTY) / strip * mrp + Convert.ToDecimal(_deptRetDtl.DRN_QTY) / strip * mrp * vattax / 100
+                                detailAmount = Convert.ToDouble(_deptRetDtl.DRN_QTY) / strip * mrp + Convert.ToDecimal(_deptRetDtl.DRN_QTY) / strip * mrp * vattax / 100
                             ElseIf (_deptRetDtl.DRC_MRPTYPE = "B") Then
-                                totalsalesprice_dedetl = Convert.ToDouble(_deptRetDtl.DRN_QTY) / strip / Convert.ToDouble(_deptRetDtl.DRN_PACK) * mrp + Convert.ToDouble(_deptRetDtl.DRN_QTY) / strip / Convert.ToDouble(_deptRetDtl.DRN_PACK) * mrp * vattax / 100
+                                detailAmount = Convert.ToDouble(_deptRetDtl.DRN_QTY) / strip / Convert.ToDouble(_deptRetDtl.DRN_PACK) * mrp + Convert.ToDouble(_deptRetDtl.DRN_QTY) / strip / Convert.ToDouble(_deptRetDtl.DRN_PACK) * mrp * vattax / 100
                             End If
-                            _deptRetDtl.DRN_AMOUNT = totalsalesprice_dedetl.ToString
+                            _deptRetDtl.DRN_AMOUNT = detailAmount.ToString
                             _deptRetDetl.Add(_deptRetDtl)
-                            checkItcSlno.Add(_deptRetDtl.IMC_SLNO)
+                            issueSlnos.Add(_deptRetDtl.IMC_SLNO)
                         Else
                             _genFun.RunScript(Me, "ShowError('Warning','Qty is not Entered');", False)
                             CType(.Items(j).FindControl("RpttxtQty"), HtmlInputText).Focus()
@@ -392,40 +392,40 @@ Partial Class Pharmacy_DepartmentReturn
                     Next j
                 End With
 
-                Dim dlstitccode As List(Of String) = checkItcSlno.Distinct.ToList
-                Dim mrp1 As Double = 0
-                Dim strip1 As Double = 0
-                Dim vattax1 As Double = 0
-                For Each itccode In dlstitccode
+                Dim distinctIssueSlnos As List(Of String) = issueSlnos.Distinct.ToList
+                Dim detailMrp As Double = 0
+                Dim detailStrip As Double = 0
+                Dim detailVattax As Double = 0
+                For Each issueSlno In distinctIssueSlnos
                     Dim totalsaleamount As Double = 0
-                    Dim _deptRetMast1 As New DeptReturnDto()
-                    For Each items As DeptReturnDetl In _deptRetDetl
+                    Dim _deptRetMaster As New DeptReturnDto()
+                    For Each detail As DeptReturnDetl In _deptRetDetl
 
-                        If (itccode = items.IMC_SLNO) Then
-                            _deptRetMast1.DRC_MRPTYPE = items.DRC_MRPTYPE
-                            _deptRetMast1.DRC_TYPE = "D"
-                            _deptRetMast1.DRC_CANCEL = items.DRC_CANCEL
-                            _deptRetMast1.DRC_FINYEAR = items.DRC_FINYEAR
-                            _deptRetMast1.DRC_SLNO = items.IMC_SLNO
+                        If (issueSlno = detail.IMC_SLNO) Then
+                            _deptRetMaster.DRC_MRPTYPE = detail.DRC_MRPTYPE
+                            _deptRetMaster.DRC_TYPE = "D"
+                            _deptRetMaster.DRC_CANCEL = detail.DRC_CANCEL
+                            _deptRetMaster.DRC_FINYEAR = detail.DRC_FINYEAR
+                            _deptRetMaster.DRC_SLNO = detail.IMC_SLNO
 
-                            mrp1 = Convert.ToDouble(IIf(items.DRN_MRP = "", "0", items.DRN_MRP))
+                            detailMrp = Convert.ToDouble(IIf(detail.DRN_MRP = "", "0", detail.DRN_MRP))
 
-                            strip1 = Convert.ToDouble(IIf(items.DRN_STRIP = "", "1", items.DRN_STRIP))
+                            detailStrip = Convert.ToDouble(IIf(detail.DRN_STRIP = "", "1", detail.DRN_STRIP))
 
-                            vattax1 = Convert.ToDouble(IIf(items.TXN_SALPER = "", "0", items.TXN_SALPER))
-                            If (items.DRC_MRPTYPE = "N") Then
+                            detailVattax = Convert.ToDouble(IIf(detail.TXN_SALPER = "", "0", detail.TXN_SALPER))
+                            If (detail.DRC_MRPTYPE = "N") Then
                                 'Calculation 1 - formula --- MRP * QTY + ((MRP * QTY )*tax/100) = amount
-                                totalsaleamount = totalsaleamount + Convert.ToDouble(items.DRN_QTY) * mrp1 + Convert.ToDouble(items.DRN_QTY) * mrp1 * vattax1 / 100
-                            ElseIf (items.DRC_MRPTYPE = "P") Then
+                                totalsaleamount = totalsaleamount + Convert.ToDouble(detail.DRN_QTY) * detailMrp + Convert.ToDouble(detail.DRN_QTY) * detailMrp * detailVattax / 100
+                            ElseIf (detail.DRC_MRPTYPE = "P") Then
                                 'calculation 2 - formula ---   Quantity / noofpacks * MRP + ( Quantity / noofpacks * MRP) * % of tax  = amount
-                                totalsaleamount = totalsaleamount + Convert.ToDouble(items.DRN_QTY) / strip1 * mrp1 + Convert.ToDecimal(items.DRN_QTY) / strip1 * mrp1 * vattax1 / 100
-                            ElseIf (items.DRC_MRPTYPE = "B") Then
-                                totalsaleamount = totalsaleamount + Convert.ToDouble(items.DRN_QTY) / strip1 / Convert.ToDouble(items.DRN_PACK) * mrp1 + Convert.ToDouble(items.DRN_QTY) / strip1 / Convert.ToDouble(items.DRN_PACK) * mrp1 * vattax1 / 100
+                                totalsaleamount = totalsaleamount + Convert.ToDouble(detail.DRN_QTY) / detailStrip * detailMrp + Convert.ToDecimal(detail.DRN_QTY) / detailStrip * detailMrp * detailVattax / 100
+                            ElseIf (detail.DRC_MRPTYPE = "B") Then
+                                totalsaleamount = totalsaleamount + Convert.ToDouble(detail.DRN_QTY) / detailStrip / Convert.ToDouble(detail.DRN_PACK) * detailMrp + Convert.ToDouble(detail.DRN_QTY) / detailStrip / Convert.ToDouble(detail.DRN_PACK) * detailMrp * detailVattax / 100
                             End If
                         End If
                     Next
-                    _deptRetMast1.DRN_AMOUNT = totalsaleamount
-                    _deptRetMast.Add(_deptRetMast1)
+                    _deptRetMaster.DRN_AMOUNT = totalsaleamount
+                    _deptRetMast.Add(_deptRetMaster)
                 Next
                 dtIssue = _pharmacyBLL.GetIssuemaster(dr_search_no)
                 Dim Result As Boolean = _pharmacyBLL.SaveDepartmentReturn(_deptRetMast, _deptRetDetl)
@@ -454,16 +454,16 @@ Partial Class Pharmacy_DepartmentReturn
 #End Region
 
 
-    Protected Function ChekVar(ByVal a As Object) As String
-        Dim val As String = ""
-        If (a = "N") Then
-            val = "No."
-        ElseIf (a = "P") Then
-            val = "Pack"
-        ElseIf (a = "B") Then
-            val = "Box"
+    Protected Function ChekVar(ByVal rateType As Object) As String
+        Dim unit As String = ""
+        If (rateType = "N") Then
+            unit = "No."
+        ElseIf (rateType = "P") Then
+            unit = "Pack"
+        ElseIf (rateType = "B") Then
+            unit = "Box"
         End If
-        Return val
+        Return unit
     End Function
 
 
@@ -483,7 +483,7 @@ Partial Class Pharmacy_DepartmentReturn
             hdVisiblePurRate.Value = dtVisibility.Rows(0).Item("PHC_PURRATE_DEPTRET").ToString
             hdVisibleSuCode.Value = dtVisibility.Rows(0).Item("su_code").ToString
         End If
-        IpparamDT = objdisbil.GET_IPPARAMDATA(Session("HoCode").ToString())
+        IpparamDT = _ipDischargeBillBLL.GET_IPPARAMDATA(Session("HoCode").ToString())
         If IpparamDT.Rows.Count > 0 Then
             decimalcount = IIf(IpparamDT.Rows.Count > 0, IpparamDT.Rows(0).Item("IPN_NETDECROUND").ToString(), 2)
         End If
@@ -569,12 +569,12 @@ Partial Class Pharmacy_DepartmentReturn
     End Sub
 #End Region
 
-#Region "Issue Ok Clcik"
+#Region "Issue Ok Click"
     Protected Sub btnIssueOk_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnIssueOk.Click
         Dim slno As String = ""
         Dim issueDate As String = "", issueNo As String = ""
         Dim rowdet As DataRow
-        Dim drslNo As String = Session("PHCode")
+        Dim phCode As String = Session("PHCode")
         Dim dtGrid As New DataTable
         Dim dtIssueDetailGrid As New DataTable
         Try
@@ -615,11 +615,11 @@ Partial Class Pharmacy_DepartmentReturn
                 For j As Integer = 0 To RptIssueList.Items.Count - 1
                     If CType(.Items(j).FindControl("ChkSelect"), HtmlInputCheckBox).Checked Then
                         issueDate = DirectCast(.Items(j).FindControl("HidIssueDate"), HtmlInputHidden).Value
-                        Dim dtbilldate As Date
-                        _genFun.ConvertToDate(issueDate, dtbilldate, "dd/MM/yyyy hh:mm:ss tt")
+                        Dim parsedIssueDate As Date
+                        _genFun.ConvertToDate(issueDate, parsedIssueDate, "dd/MM/yyyy hh:mm:ss tt")
                         issueNo = DirectCast(.Items(j).FindControl("HidIssueNo"), HtmlInputHidden).Value
                         issueNo = issueNo.PadLeft(6, "0")
-                        slno = _pharmacyBLL.GetIssueSlno(issueNo, dtbilldate, drslNo)
+                        slno = _pharmacyBLL.GetIssueSlno(issueNo, parsedIssueDate, phCode)
 
                         dtGrid = _pharmacyBLL.GetIssueDetails(slno)
 
