@@ -131,10 +131,10 @@ Partial Class Pharmacy_DepartmentReturn
 
                 NewRow = DtIssueList.NewRow
                 count = count + 1
-                Dim footSlno As Integer = 0
+                Dim editedRow As Integer = 0
                 If Not DtIssueList.Select("Slno='" & CType(.FindControl("HidFootSlno"), HtmlInputHidden).Value & "'").Count = 0 And hdIssueEdited.Value = "E" Then
                     hdIssueEdited.Value = "0"
-                    footSlno = 1
+                    editedRow = 1
                     NewRow = DtIssueList.Select("Slno='" & CType(.FindControl("HidFootSlno"), HtmlInputHidden).Value & "'").FirstOrDefault
                 Else
                     NewRow("Slno") = count
@@ -142,7 +142,7 @@ Partial Class Pharmacy_DepartmentReturn
 
                 NewRow("IssueDate") = CType(.FindControl("footDate"), HtmlInputText).Value
                 NewRow("IssueNo") = CType(.FindControl("footIssueNo"), HtmlInputText).Value
-                If footSlno <> 1 Then
+                If editedRow <> 1 Then
                     DtIssueList.Rows.Add(NewRow)
                 End If
             End With
